@@ -114,7 +114,7 @@ Partial Public Class frmRemoto
         CargarIniLog()
         ' The path uses the current working directory, not the executable's folder; Image.FromFile
         ' throws if sincroniza.gif is not there.
-        PictureSincronizar.Image = Image.FromFile(System.Environment.CurrentDirectory + "\sincroniza.gif")
+        PictureSincronizar.Image = Image.FromFile(IO.Path.Combine(System.Environment.CurrentDirectory, "sincroniza.gif"))
         _cargado = False
         tmrSaldo.Start()
         tmrSincronizacion.Start()

@@ -469,10 +469,10 @@ Partial Public Class frmRemoto
             _detener = True
             _conteto2 = 0
             tmrSincronizacion.Stop()
-            PictureSincronizar.Image = Image.FromFile(Environment.CurrentDirectory & "\stopGif.gif")
+            PictureSincronizar.Image = Image.FromFile(IO.Path.Combine(Environment.CurrentDirectory, "stopGif.gif"))
         Else
             Application.DoEvents()
-            PictureSincronizar.Image = Image.FromFile(Environment.CurrentDirectory & "\sincroniza.gif")
+            PictureSincronizar.Image = Image.FromFile(IO.Path.Combine(Environment.CurrentDirectory, "sincroniza.gif"))
             Application.DoEvents()
             _conteto2 = 0
             tmrSincronizacion.Start()
@@ -573,6 +573,14 @@ Partial Public Class frmRemoto
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the tag prefixes (PreFijo, PosFijo, Activo) that frmCarril.ObtenerPosFijo reads.
+    ''' </summary>
+    Private Sub CargarAntena()
+        _consulta = "SELECT PreFijo, PosFijo, Activo FROM Antena;"
+        _dataSetPrefijo = _transacciones.ObtenerFuenteDeDatosMYSQL(_consulta)
     End Sub
 
     Private Sub tmrSocket_Tick(sender As Object, e As EventArgs) Handles tmrSocket.Tick
