@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Installs what Monitor needs and is missing (Debian's mono-complete, mariadb-server, xvfb), then
+# Installs what Monitor needs and is missing (Debian's mono-complete, mariadb-server, xvfb, xauth), then
 # starts a local MariaDB with lower_case_table_names=1 when none runs and creates the plaza
 # database of src/Conexion.XML (database, user and password "monitor") from src/schema.sql.
 set -euo pipefail
@@ -9,7 +9,7 @@ printf '[mysqld]\nlower_case_table_names=1\n' > /etc/mysql/mariadb.conf.d/99-mon
 need=()
 command -v mono >/dev/null || need+=(mono-complete)
 command -v mariadbd >/dev/null || need+=(mariadb-server)
-command -v Xvfb >/dev/null || need+=(xvfb)
+command -v xvfb-run >/dev/null && command -v xauth >/dev/null || need+=(xvfb xauth)
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
