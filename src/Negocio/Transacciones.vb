@@ -14,8 +14,7 @@ Public Class Transacciones
             .Database = servidor("database").ToString.Trim,
             .UserID = servidor("user").ToString.Trim,
             .Password = servidor("password").ToString.Trim,
-            .Port = CUInt(servidor("port")),
-            .AllowUserVariables = True
+            .Port = CUInt(servidor("port"))
         }
         constructor("SslMode") = servidor("SslMode").ToString.Trim
         _cadenaConexion = constructor.ConnectionString
