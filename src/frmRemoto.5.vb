@@ -384,6 +384,7 @@ Partial Public Class frmRemoto
             For Each row As DataRow In ds.Tables(0).Rows
                 _asunto = "Incidencia: " & row("Dispositivo").ToString()
                 _msj = "Notificación de incidencia presentada en la plaza de cobro: " & row("CasetaID").ToString & " Carril: " & row("CarrilID").ToString & " sentido:" & row("Cuerpo").ToString & " Causa: " & row("Descripcion").ToString()
+                If _enviaEmail = 1 Then sql.Enviar(_remitente, _pswRemitente, _emailemisor, _asunto, _msj)
 
             Next
         End If
@@ -493,12 +494,13 @@ Partial Public Class frmRemoto
 
     End Sub
 
-    Private Sub dgvAlarma_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgvAlarma_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRetiros.CellClick
         If Me.dgvRetiros Is Nothing Then Return
 
         If Me.dgvRetiros.RowCount <= 0 Then Return
         If e.ColumnIndex < 2 Then Return
         Dim name = CType(Me.dgvRetiros.Columns(e.ColumnIndex), System.Windows.Forms.DataGridViewColumn).Name
+        ObtenerFilaGridAlarmaT(name)
 
     End Sub
 
