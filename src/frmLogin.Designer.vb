@@ -34,6 +34,7 @@ Partial Class frmLogin
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Panel1.SuspendLayout()
@@ -171,6 +172,7 @@ Partial Class frmLogin
         'Panel3
         '
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel3.Controls.Add(Me.Button2)
         Me.Panel3.Controls.Add(Me.Button1)
         Me.Panel3.Controls.Add(Me.btnEntrar)
         Me.Panel3.Location = New System.Drawing.Point(211, 60)
@@ -193,6 +195,21 @@ Partial Class frmLogin
         Me.Button1.TabIndex = 13
         Me.Button1.Text = "Cancelar"
         Me.Button1.UseVisualStyleBackColor = False
+        '
+        'Button2
+        '
+        Me.Button2.BackColor = System.Drawing.SystemColors.Desktop
+        Me.Button2.FlatAppearance.BorderSize = 0
+        Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button2.ForeColor = System.Drawing.Color.White
+        Me.Button2.Location = New System.Drawing.Point(413, 160)
+        Me.Button2.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(117, 50)
+        Me.Button2.TabIndex = 14
+        Me.Button2.Text = "Carriles"
+        Me.Button2.UseVisualStyleBackColor = False
         '
         'Panel2
         '
@@ -253,5 +270,6 @@ Partial Class frmLogin
     Friend WithEvents Label5 As Label
     Friend WithEvents btnEntrar As Button
     Friend WithEvents Button1 As Button
+    Friend WithEvents Button2 As Button
     Friend WithEvents Panel3 As Panel
 End Class

@@ -206,7 +206,7 @@ Public Class frmLogin
         Me.Close()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
         Dim frmMenu As New frmMenu
         frmMenu.Show()
