@@ -64,7 +64,7 @@ Public Class frmTurno
         Else
             If _vista.ExisteSesionAbierta(CInt(_cr)) Then
                 Dim frmAviso As New frmAviso
-                frmAviso.txtMensaje.Text = "Ya existe una sesión abierta con el ID de CR: " & _cr & vbNewLine & "Favor de verificarlo."
+                Negocio.Excepciones.Instance().Mensaje = "Ya existe una sesión abierta con el ID de CR: " & _cr & vbNewLine & "Favor de verificarlo."
                 frmAviso.ShowDialog()
 
                 ' The dialog stays open so another register can be chosen.
