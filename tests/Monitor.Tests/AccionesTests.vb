@@ -10,10 +10,6 @@ Public Class AccionesTests
         Return Consultar("SELECT * FROM solicitud WHERE CarrilID=@p0", carril)
     End Function
 
-    Private Function Mensaje(esperado As String) As String
-        Return Esperar(Function() Leer(Function() remoto.lblFilasCarril.Text), esperado)
-    End Function
-
     ''' <summary>Turno's button on the lane's row, as the chief clicks it.</summary>
     Private Sub PulsarTurno(carril As Integer)
         AbrirRemoto()
@@ -35,8 +31,8 @@ Public Class AccionesTests
     Public Sub CerrarUnTurnoGuardaLaSolicitudYAvisaAlCarril()
         Cajero(9102)
         Dim id As Long = Turno(79, 9102)
-        Consultar("INSERT INTO Operacion (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraInicio, TipoOperacion, Importe)
-                   VALUES (@p0, 79, 'A', 1, CURDATE(), '06:00:00', 'FONDO', 500), (@p0, 79, 'A', 1, CURDATE(), '06:00:00', 'RETIRO', 500);", Plaza)
+        Operacion(79, "FONDO", 500)
+        Operacion(79, "RETIRO", 500)
         PulsarTurno(79)
         Dim turnoCR As frmTurno = Dialogo(Of frmTurno)()
         Assert.Equal("CERRAR", turnoCR.lblTipoOperacion.Text)
@@ -61,9 +57,9 @@ Public Class AccionesTests
         Turno(83, 9104)
         Turno(84, 9104, abierto:=False)
         Turno(85, 9105)
-        Consultar("INSERT INTO Operacion (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraInicio, TipoOperacion, Importe)
-                   VALUES (@p0, 82, 'A', 1, CURDATE(), '06:00:00', 'FONDO', 500), (@p0, 83, 'A', 1, CURDATE(), '06:00:00', 'FONDO', 500),
-                          (@p0, 83, 'A', 1, CURDATE(), '06:00:00', 'RETIRO', 200);", Plaza)
+        Operacion(82, "FONDO", 500)
+        Operacion(83, "FONDO", 500)
+        Operacion(83, "RETIRO", 200)
         PulsarTurno(81)
         Assert.StartsWith("Imposible realizar operación. Corte proximo en ", Aviso())
         PulsarTurno(82)
@@ -149,7 +145,7 @@ Public Class AccionesTests
     Public Sub UnRetiroGuardaLaSolicitudConSuImporteYAvisaAlCarril()
         Cajero(9107)
         Dim id As Long = Turno(88, 9107)
-        Consultar("INSERT INTO Aforo (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraEvento, PagoID, Importe_CR) VALUES (@p0, 88, 'A', 1, CURDATE(), '07:00:00', 'NOR', 9000);", Plaza)
+        Ventas(88, 9000)
         EnPantalla(Sub()
                        remoto.btnNotificacionRetiro.PerformClick()
                        remoto.lblFilasCarril.Text = ""

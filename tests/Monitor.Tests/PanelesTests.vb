@@ -21,14 +21,6 @@ Public Class PanelesTests
                               Plaza, Jefe, alarmaID, descripcion, solicitud).Rows(0)(0))
     End Function
 
-    Private Sub Ventas(carril As Integer, importe As Decimal)
-        Consultar("INSERT INTO Aforo (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraEvento, PagoID, Importe_CR) VALUES (@p0, @p1, 'A', 1, CURDATE(), '07:00:00', 'NOR', @p2);", Plaza, carril, importe)
-    End Sub
-
-    Private Sub Operacion(carril As Integer, tipo As String, importe As Decimal)
-        Consultar("INSERT INTO Operacion (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraInicio, TipoOperacion, Importe) VALUES (@p0, @p1, 'A', 1, CURDATE(), '06:00:00', @p2, @p3);", Plaza, carril, tipo, importe)
-    End Sub
-
     <Fact>
     Public Sub LaPantallaPrincipalCargaSusAjustesYArrancaSusRelojes()
         Assert.Equal(CByte(1), Campo(remoto, "_mostrarSaldoRetiro"))
@@ -179,7 +171,7 @@ Public Class PanelesTests
                    INSERT INTO detallealarma (CasetaID, CarrilID, Cuerpo, UsuarioID, AlarmaID, Fecha, Hora) VALUES (@p0, 87, 'A', @p1, 33, CURDATE() - INTERVAL 1 DAY, CURTIME());", Plaza, Jefe)
         EnPantalla(Sub() remoto.btnEstatusDispositivos.PerformClick())
         Empezar(Sub() Pulsar(remoto.dgvEstatusDispositivos, FilaDe(remoto.dgvEstatusDispositivos, "ID", 903), "btnDetalleDispositivo"))
-        Assert.Equal("Alarma no encontrada en los ultimos 5 minutos.", Esperar(Function() Leer(Function() remoto.lblFilasCarril.Text), "Alarma no encontrada en los ultimos 5 minutos."))
+        Assert.Equal("Alarma no encontrada en los ultimos 5 minutos.", Mensaje("Alarma no encontrada en los ultimos 5 minutos."))
     End Sub
 
     <Fact>

@@ -146,10 +146,20 @@ Public Module Pantalla
                     DELETE FROM solicitud WHERE CarrilID IN ({lista});", Plaza)
     End Sub
 
-    Public Sub Cajero(usuario As Integer, Optional apellido As String = "Perez")
+    ''' <summary>Cash sales (payment NOR) at 07:00 of the test shift of Turno on the lane.</summary>
+    Public Sub Ventas(carril As Integer, importe As Decimal)
+        Consultar("INSERT INTO Aforo (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraEvento, PagoID, Importe_CR) VALUES (@p0, @p1, 'A', 1, CURDATE(), '07:00:00', 'NOR', @p2);", Plaza, carril, importe)
+    End Sub
+
+    ''' <summary>A float (FONDO) or a withdrawal (RETIRO) of the test shift of Turno on the lane.</summary>
+    Public Sub Operacion(carril As Integer, tipo As String, importe As Decimal)
+        Consultar("INSERT INTO Operacion (CasetaID, CarrilID, Cuerpo, TurnoID, FechaOperacion, HoraInicio, TipoOperacion, Importe) VALUES (@p0, @p1, 'A', 1, CURDATE(), '06:00:00', @p2, @p3);", Plaza, carril, tipo, importe)
+    End Sub
+
+    Public Sub Cajero(usuario As Integer)
         Consultar("DELETE FROM Usuario WHERE UsuarioID=@p0;
-                   INSERT INTO Usuario (UsuarioID, Password, UsuarioTipoID, Nombre, ApellidoPaterno, CasetaID) VALUES (@p0, '77', 4, 'Luis', @p1, @p2);",
-                  usuario, apellido, Plaza)
+                   INSERT INTO Usuario (UsuarioID, Password, UsuarioTipoID, Nombre, ApellidoPaterno, CasetaID) VALUES (@p0, '77', 4, 'Luis', 'Perez', @p1);",
+                  usuario, Plaza)
     End Sub
 
     Public Function Consultar(sql As String, ParamArray valores() As Object) As DataTable
@@ -174,6 +184,11 @@ End Module
 Public MustInherit Class Prueba
     Implements IDisposable
     Protected ReadOnly remoto As frmRemoto = AbrirRemoto()
+
+    ''' <summary>What lblFilasCarril shows once it shows the expected text (a lane's message, a notice), or after ten seconds.</summary>
+    Protected Function Mensaje(esperado As String) As String
+        Return Esperar(Function() Leer(Function() remoto.lblFilasCarril.Text), esperado)
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CerrarDialogos()

@@ -130,7 +130,7 @@ Public Class TemporizadoresTests
             Dim datos As Byte() = Text.Encoding.UTF8.GetBytes("Carril 89 abierto")
             cliente.Send(datos, datos.Length, "127.0.0.1", 20145)
         End Using
-        Assert.Equal("Carril 89 abierto", Esperar(Function() Leer(Function() remoto.lblFilasCarril.Text), "Carril 89 abierto"))
+        Assert.Equal("Carril 89 abierto", Mensaje("Carril 89 abierto"))
     End Sub
 
     <Fact>
