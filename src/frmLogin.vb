@@ -22,6 +22,7 @@ Public Class frmLogin
 
             Return CadenaBase
         Catch ex As Exception
+            txtEstatus.Text = ex.Message
             Return ""
         End Try
     End Function
@@ -43,6 +44,8 @@ Public Class frmLogin
 
         Dim datosRetorno As New DataSet
         Dim cnParse() As String = Split(_sCadenaConexion, ";", , CompareMethod.Text)
+        ' Without the six settings of Conexion.XML there is no plaza to list; the cause stays in txtEstatus.
+        If cnParse.Length < 6 Then Exit Sub
         Dim dt As New DataTable("cn")
         dt.Columns.Add(New DataColumn("Server"))
         dt.Columns.Add(New DataColumn("database"))
@@ -161,6 +164,7 @@ Public Class frmLogin
         Dim _sCadenaConexion As String = ObtenerCadenaBase()
 
         Dim datosRetorno As New DataSet
+        If _fila Is Nothing Then Exit Sub
         _transacciones = New Transacciones(_fila, _sCadenaConexion, True)
 
         Dim Qry As String = "Select * From Usuario where UsuarioID='" & txtUsr.Text & "' And Password='" & txtPws.Text & "' And UsuarioTipoID In (3,4)"

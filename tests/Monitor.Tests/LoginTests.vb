@@ -17,6 +17,24 @@ Public Class LoginTests
         Assert.Contains("Aaa Prueba", plazas)
         Assert.DoesNotContain("Aab Inactiva", plazas)
         Assert.Equal(plazas.OrderBy(Function(p) p, StringComparer.OrdinalIgnoreCase), plazas)
+        ' Without Conexion.XML the login opens with the cause and no plazas, and Entrar says it again.
+        Dim archivo As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Conexion.XML")
+        Dim original As String = IO.File.ReadAllText(archivo)
+        IO.File.Delete(archivo)
+        Try
+            Dim login As frmLogin = Leer(Function()
+                                             Dim abierto As New frmLogin
+                                             abierto.Show()
+                                             abierto.txtUsr.Text = Jefe.ToString
+                                             abierto.txtPws.Text = "4321"
+                                             abierto.btnEntrar.PerformClick()
+                                             Return abierto
+                                         End Function)
+            Assert.Contains("Conexion.XML", login.txtEstatus.Text)
+            Assert.Equal(0, login.cboPlaza.Items.Count)
+        Finally
+            IO.File.WriteAllText(archivo, original)
+        End Try
     End Sub
 
     <Fact>
