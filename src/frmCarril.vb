@@ -56,9 +56,14 @@ Public Class frmCarril
     End Sub
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
 
-        ' An empty amount becomes "0" so the Decimal conversion below has a value.
+        ' An empty amount becomes "0" so the Decimal conversion below has a value; other text that
+        ' is not a number keeps the dialog open with a message.
         If ((txtFondoInicial.Text.Trim.Length <= 0)) Then
             txtFondoInicial.Text = 0
+        End If
+        If Not IsNumeric(txtFondoInicial.Text) Then
+            txtMsj.Text = "Debe capturar sólo números."
+            Return
         End If
 
         Dim drv As DataRowView = CType(cboOperacion.SelectedItem, DataRowView)
@@ -148,20 +153,21 @@ END as TipoTag,Clase,SALDO as Saldo  from Toll where NUMTAR='" + (txtTagID.Text 
                               "TipoTag=" & ds.Tables(0).Rows(0).Item("TipoTag") & " " & "Clase=" & ds.Tables(0).Rows(0).Item("Clase") & vbNewLine &
                               "SALDO=" & ds.Tables(0).Rows(0).Item("Saldo")
 
-            ' Only VALIDO marks the tag active; any other status turns Aceptar red and locks the
-            ' tag box.
+            ' Only VALIDO marks the tag active and locks the tag box and the search, so the tag
+            ' sent is the one found; any other status turns Aceptar red and leaves both open for
+            ' another tag.
             If (ds.Tables(0).Rows(0).Item("EstadoID").ToString.Trim() = "VALIDO") Then
                 _tlpActivo = True
                 btnAceptar.BackColor = Color.FromArgb(0, 192, 0)
-                txtTagID.Enabled = True
+                txtTagID.Enabled = False
             Else
                 _tlpActivo = False
                 btnAceptar.BackColor = Color.Red
-                txtTagID.Enabled = False
+                txtTagID.Enabled = True
             End If
 
             txtMsj.Text = valor
-            btnBuscar.Enabled = False
+            btnBuscar.Enabled = Not _tlpActivo
         Catch ex As Exception
             txtMsj.Text = ex.Message
         End Try
@@ -194,9 +200,11 @@ END as TipoTag,Clase,SALDO as Saldo  from Toll where NUMTAR='" + (txtTagID.Text 
             txtTagID.Text = ""
 
             ' Leaving code 16 clears the lookup result so an earlier valid tag cannot carry over
-            ' to another operation.
+            ' to another operation, and opens the tag box and the search again.
             _tlpActivo = False
             btnAceptar.BackColor = Color.FromArgb(0, 192, 0)
+            txtTagID.Enabled = True
+            btnBuscar.Enabled = True
         End If
 
     End Sub

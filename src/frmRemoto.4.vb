@@ -158,6 +158,7 @@ Partial Public Class frmRemoto
                         _carril.ShowDialog()
 
                         If _carril._cancelar = True Then
+                            ActivarSincronizacion()
                             Exit Sub
                         End If
                         'Obtener el TipoOperacionID
@@ -309,7 +310,7 @@ Partial Public Class frmRemoto
                             Else
                                 Dim RestaFondoEfectivo As Decimal = 0
                                 If _importeFondo > 0 Then
-                                    RestaFondoEfectivo = _importeFondo - Decimal.Parse(_turnoActual.Tables(0).Rows(0).Item("Importe"))
+                                    RestaFondoEfectivo = _importeFondo - Decimal.Parse(_turnoActual.Tables(0).Compute("Sum(Importe)", ""))
                                     If RestaFondoEfectivo > 0 Then
                                         _datosAviso.Espera = 5
                                         _datosAviso.Mensaje = "Proceso cancelado." & vbCrLf & "falta por retirar: " & RestaFondoEfectivo & "pesos del Fondo Inicial."
@@ -346,7 +347,7 @@ Partial Public Class frmRemoto
                         _carril.txtFondoInicial.Text = 0
 
                         _carril.lblCRActual.Text = usuarioTurnoActualID
-                        If _carril.cboCR.Items.Count > 0 Then
+                        If _carril.cboCR.SelectedIndex < 0 And _carril.cboCR.Items.Count > 0 Then
                             _carril.cboCR.SelectedIndex = 0
                         End If
 

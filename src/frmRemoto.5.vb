@@ -117,7 +117,7 @@ Partial Public Class frmRemoto
                     Dim importeCalculado As Decimal
                     frmRetiro.txtImporte.Text = dgvRetiros.CurrentCell.Value
 
-                    frmRetiro.ShowDialog()
+                    If frmRetiro.ShowDialog() <> DialogResult.OK Then Return
 
                     Dim tipoAccionID As Integer = 4
                     AbreCierraTurno(id, tempID, frmRetiro._importe, carrilID, cuerpo, userLogged, tipoAccionID, "NA")
@@ -236,6 +236,7 @@ Partial Public Class frmRemoto
                 dgvNotificaciones.Visible = False
                 dgvAlarmas.Visible = False
                 dgvIndidencias.Visible = False
+                dgvEstatusDispositivos.Visible = False
 
                 btnNotificacionRetiro.BackColor = Color.Red
                 btnAperturaCierre.BackColor = Color.FromArgb(0, 192, 0)
@@ -256,6 +257,7 @@ Partial Public Class frmRemoto
                 dgvNotificaciones.Visible = False
                 dgvAlarmas.Visible = False
                 dgvIndidencias.Visible = False
+                dgvEstatusDispositivos.Visible = False
 
                 btnNotificacionRetiro.BackColor = Color.FromArgb(0, 192, 0)
                 btnAperturaCierre.BackColor = Color.Red
@@ -274,6 +276,7 @@ Partial Public Class frmRemoto
                 dgvNotificaciones.Visible = False
                 dgvAlarmas.Visible = False
                 dgvIndidencias.Visible = False
+                dgvEstatusDispositivos.Visible = False
 
                 btnNotificacionRetiro.BackColor = Color.FromArgb(0, 192, 0)
                 btnAperturaCierre.BackColor = Color.FromArgb(0, 192, 0)
@@ -292,6 +295,7 @@ Partial Public Class frmRemoto
                 dgvNotificaciones.Visible = True
                 dgvAlarmas.Visible = False
                 dgvIndidencias.Visible = False
+                dgvEstatusDispositivos.Visible = False
 
                 btnNotificacionRetiro.BackColor = Color.FromArgb(0, 192, 0)
                 btnAperturaCierre.BackColor = Color.FromArgb(0, 192, 0)
@@ -311,6 +315,7 @@ Partial Public Class frmRemoto
                 dgvNotificaciones.Visible = False
                 dgvAlarmas.Visible = True
                 dgvIndidencias.Visible = False
+                dgvEstatusDispositivos.Visible = False
 
                 btnNotificacionRetiro.BackColor = Color.FromArgb(0, 192, 0)
                 btnAperturaCierre.BackColor = Color.FromArgb(0, 192, 0)
@@ -329,6 +334,7 @@ Partial Public Class frmRemoto
                 dgvNotificaciones.Visible = False
                 dgvAlarmas.Visible = False
                 dgvIndidencias.Visible = True
+                dgvEstatusDispositivos.Visible = False
 
                 btnNotificacionRetiro.BackColor = Color.FromArgb(0, 192, 0)
                 btnAperturaCierre.BackColor = Color.FromArgb(0, 192, 0)
@@ -466,6 +472,7 @@ Partial Public Class frmRemoto
 
 
     Private Sub ActivarSincronizacion()
+        Dim imagenAnterior As Image = PictureSincronizar.Image
         If Not _detener Then
             _detener = True
             _conteto2 = 0
@@ -479,6 +486,7 @@ Partial Public Class frmRemoto
             tmrSincronizacion.Start()
             _detener = False
         End If
+        If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
     End Sub
 
     Private Sub PictureSincronizar_Click(sender As Object, e As EventArgs) Handles PictureSincronizar.Click

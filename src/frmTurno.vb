@@ -44,9 +44,17 @@ Public Class frmTurno
     End Sub
 
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
-        ' Blank input becomes 0 so the Decimal conversion below gets a number.
+        ' Blank input becomes 0 so the Decimal conversion below gets a number; other text that is
+        ' not a number is refused and the dialog stays open.
         If txtFondoInicial.Text.Trim.Length <= 0 Then
             txtFondoInicial.Text = 0
+        End If
+        If Not IsNumeric(txtFondoInicial.Text) Then
+            Dim frmAviso As New frmAviso
+            Negocio.Excepciones.Instance().Mensaje = "Debe capturar sólo números."
+            frmAviso.ShowDialog()
+            frmAviso.Dispose()
+            Exit Sub
         End If
         _cancelar = False
         _cr = cboCR.SelectedValue
@@ -57,6 +65,7 @@ Public Class frmTurno
             Dim frmTurnoConf As New frmConfirmacion
             frmTurnoConf.txtTexto.Text = "El CR seleccionado ya tiene un turno abierta." + vbNewLine + "¿Desea cerrar el turno?"
             frmTurnoConf.ShowDialog()
+            frmTurnoConf.Dispose()
             ' Cancelling the confirmation returns without closing, so this dialog stays open.
             If frmTurnoConf._cancelar Then
                 Exit Sub
@@ -66,6 +75,7 @@ Public Class frmTurno
                 Dim frmAviso As New frmAviso
                 Negocio.Excepciones.Instance().Mensaje = "Ya existe una sesión abierta con el ID de CR: " & _cr & vbNewLine & "Favor de verificarlo."
                 frmAviso.ShowDialog()
+                frmAviso.Dispose()
 
                 ' The dialog stays open so another register can be chosen.
                 Exit Sub
