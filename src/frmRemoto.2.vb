@@ -178,7 +178,7 @@ Partial Public Class frmRemoto
         table.GridColumnStyles.Add(columnID11)
 
         Dim column1ID1 As New DataGridTextBoxColumn
-        column1ID1.MappingName = (" Caseta")
+        column1ID1.MappingName = ("Caseta")
         column1ID1.HeaderText = "Caseta"
         column1ID1.Width = 75
         column1ID1.ReadOnly = True
@@ -214,7 +214,7 @@ Partial Public Class frmRemoto
 
         Dim column3I4 As New DataGridTextBoxColumn
         column3I4.MappingName = ("FechaInicio")
-        column3I4.HeaderText = "FechaFin"
+        column3I4.HeaderText = "FechaInicio"
         column3I4.Width = 75
         column3I4.ReadOnly = True
         table.GridColumnStyles.Add(column3I4)
@@ -316,6 +316,10 @@ Partial Public Class frmRemoto
         lblFilasCarril.Text = ""
         If Not _ex Is Nothing Then
             lblFilasCarril.Text = _ex.Message
+            Exit Sub
+        End If
+        ' An empty DetalleTurno gives no date and no lane has a shift to show.
+        If String.IsNullOrEmpty(MaxFechaOperacion) Then
             Exit Sub
         End If
         Dim FomatoFechaActual As Date = DateAdd(DateInterval.Day, -5, DateTime.Parse(MaxFechaOperacion))

@@ -433,8 +433,8 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
                          And CarrilID=" & carril & "  
                          And Cuerpo='" & cuerpo & "' 
                          And PagoID='NOR';"
-            ' A failed sales query stops the whole scan. Lanes already added stay in the grid, and
-            ' later lanes are not checked.
+            ' A failed sales, float or withdrawal query stops the whole scan. Lanes already added
+            ' stay in the grid, and later lanes are not checked.
             _ex = _transacciones.Suma(_consulta, ventas)
             If _ex IsNot Nothing Then
                 Exit For
@@ -449,6 +449,9 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
                         And Cuerpo='" & cuerpo & "' 
                         And TipoOperacion='FONDO';"
             _ex = _transacciones.Suma(_consulta, fondos)
+            If _ex IsNot Nothing Then
+                Exit For
+            End If
 
             retiros = 0
             _consulta = "Select IFNULL(Sum(Importe),0) as Total 
@@ -459,6 +462,9 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
                         And Cuerpo='" & cuerpo & "' 
                         And TipoOperacion='RETIRO';"
             _ex = _transacciones.Suma(_consulta, retiros)
+            If _ex IsNot Nothing Then
+                Exit For
+            End If
 
             ' A lane is flagged only when sales exceed the float and sales minus withdrawals
             ' exceed the limit. For example, sales of 12,000 with withdrawals of 5,000 give a
@@ -538,9 +544,9 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
             ' request validity, 4 is expiry time, 5 is CR session check, 6 is sync time, and 7 is
             ' disconnect time. Tags after the eighth are ignored.
             For Each xmlNodeTag In xmlNodesTag
-                dato = xmlNodeTag.ChildNodes.Item(0).InnerText
-                ' A blank tag keeps the current value, but the position counter still advances so
-                ' later tags keep their meaning.
+                dato = If(xmlNodeTag.HasChildNodes, xmlNodeTag.ChildNodes.Item(0).InnerText, "")
+                ' A blank or empty tag keeps the current value, but the position counter still
+                ' advances so later tags keep their meaning.
                 If dato.Trim().Length > 0 Then
                     Select Case contDato
                         Case 0

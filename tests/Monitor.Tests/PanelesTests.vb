@@ -83,6 +83,8 @@ Public Class PanelesTests
 
     <Fact>
     Public Sub LosTurnosMuestranElUltimoDeCadaCarrilConSuAccion()
+        Consultar("DELETE FROM DetalleTurno")
+        EnPantalla(Sub() remoto.btnAperturaCierre.PerformClick())
         Turno(73, 9110, abierto:=False)
         Dim abierto As Long = Turno(73, 9110)
         Dim cerrado As Long = Turno(74, 9110, abierto:=False)
@@ -162,7 +164,11 @@ Public Class PanelesTests
         Dim detalle As frmDetalleDispositivos = Dialogo(Of frmDetalleDispositivos)()
         Assert.Equal("Bitacora de estatus de Impresora", detalle.lblAlarma.Text)
         Assert.Equal("Sin papel", CType(detalle.dgvDetalleDispositivo.DataSource, DataTable).Rows(0)("Descripcion"))
-        EnPantalla(Sub() detalle.btnCerrar.PerformClick())
+        EnPantalla(Sub()
+                       detalle.btnCerrar.PerformClick()
+                       remoto.btnIncidencias.PerformClick()
+                   End Sub)
+        Assert.False(remoto.dgvEstatusDispositivos.Visible)
     End Sub
 
     <Fact>

@@ -148,7 +148,7 @@ Public Class TemporizadoresTests
         Dim original As String = IO.File.ReadAllText(archivo)
         Dim valores As Object()
         Try
-            IO.File.WriteAllText(archivo, "<Plazas>" & String.Concat({"0", " ", "30", "7", "5", "0", "20", "100", "99"}.Select(Function(v) $"<tag><valor>{v}</valor></tag>")) & "</Plazas>")
+            IO.File.WriteAllText(archivo, "<Plazas>" & String.Concat({"0", " ", "30", Nothing, "5", "0", "20", "100", "99"}.Select(Function(v) If(v Is Nothing, "<tag/>", $"<tag><valor>{v}</valor></tag>"))) & "</Plazas>")
             valores = Leer(Function()
                                Poner(remoto, "_topeMaximoPorCarril", 1)
                                Llamar(remoto, "CargarIniLog")
@@ -159,6 +159,6 @@ Public Class TemporizadoresTests
             IO.File.WriteAllText(archivo, original)
             EnPantalla(Sub() Llamar(remoto, "CargarIniLog"))
         End Try
-        Assert.Equal(New Object() {0, 1, 30, 7, 5, 0, 20, 100}, valores)
+        Assert.Equal(New Object() {0, 1, 30, 15, 5, 0, 20, 100}, valores)
     End Sub
 End Class
