@@ -42,7 +42,7 @@ Partial Public Class frmRemoto
                     Dim alarmasID As String = 0
                     Dim tituloAlarma = "Bitacora de estatus de " + dispositivo
                     ObtenerAlarmaID(dispositivo, alarmasID)
-                    Dim cr = "select Fecha,Hora,TurnoID,CasetaID,CarrilID,Descripcion from DetalleAlarma where Fecha='" + horaFinActual.ToString("yyyy-MM-dd") + "' And Hora >='" + horaFinAnterior.ToString("HH:mm:ss") + "' And AlarmaID In (" + alarmasID + ") order by Consecutivo desc;"
+                    Dim cr = "select Fecha,Hora,TurnoID,CasetaID,CarrilID,Descripcion from DetalleAlarma where Fecha<='" + horaFinActual.ToString("yyyy-MM-dd") + "' And TIMESTAMP(Fecha,Hora) >='" + horaFinAnterior.ToString("yyyy-MM-dd HH:mm:ss") + "' And AlarmaID In (" + alarmasID + ") order by Consecutivo desc;"
                     Dim alarmas As DataSet = New DataSet
                     alarmas = _transacciones.ObtenerFuenteDeDatosMYSQL(cr)
                     If Not _transacciones.EsFuenteDatosValido(alarmas) Then
