@@ -431,6 +431,8 @@ INNER JOIN alarma al
                 Exit Sub
             End If
             For Each Fila As DataRow In DtResultadoCaducadosSolicitudCarril.Tables(0).Rows
+                ' A request with no date or time can't be aged; later requests still expire.
+                If IsDBNull(Fila.Item("FechaSolicitud")) Then Continue For
                 Fecha = Fila.Item("FechaSolicitud")
                 FechaFullTmp = CDate(Fila.Item("Fecha"))
                 Fechastr = FechaFullTmp.ToString("yyyy-MM-dd")
@@ -443,9 +445,11 @@ INNER JOIN alarma al
                     ' values that were read.
                     _consulta = " UPDATE detallealarma SET solicitud=0 WHERE Consecutivo=" & Fila.Item("ID") & " And Fecha='" & Fechastr & "' And Hora='" & Horastr & "'"
                     _ex = _transacciones.Actualizar(_consulta)
+                    If _ex IsNot Nothing Then lblFilasCarril.Text = _ex.Message
                 End If
             Next
         Catch ex As Exception
+            lblFilasCarril.Text = ex.Message
         End Try
     End Sub
     ''' <summary>
@@ -462,6 +466,8 @@ INNER JOIN alarma al
             Exit Sub
         End If
         For Each Fila As DataRow In DtSolicitudCaducados.Tables(0).Rows
+            ' A request with no date can't be aged; later requests still expire.
+            If IsDBNull(Fila.Item("FechaSolicitud")) Then Continue For
             FechaSolicitud = Fila.Item("FechaSolicitud")
             ' Measured in seconds, unlike the minutes used for lane requests: requested 10:00:00,
             ' now 10:01:30 gives 90.
@@ -471,6 +477,7 @@ INNER JOIN alarma al
             If Diferencia > _vigenciaSolicitud Then
                 _consulta = "UPDATE solicitud SET Atendido=1 WHERE SolicitudID=" & Fila.Item("SolicitudID")
                 _ex = _transacciones.Actualizar(_consulta)
+                If _ex IsNot Nothing Then lblFilasCarril.Text = _ex.Message
             End If
         Next
     End Sub
