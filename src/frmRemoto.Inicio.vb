@@ -170,90 +170,90 @@ Partial Public Class frmRemoto
         table.MappingName = "DT"
         table.GridColumnStyles.Clear()
         ' Crea columnas de texto enlazadas a los campos data coincidentes.
-        Dim columnID11 As New DataGridTextBoxColumn
-        columnID11.MappingName = ("Turno")
-        columnID11.HeaderText = "Turno"
-        columnID11.Width = 80
-        columnID11.ReadOnly = True
-        table.GridColumnStyles.Add(columnID11)
+        Dim columnTurno As New DataGridTextBoxColumn
+        columnTurno.MappingName = ("Turno")
+        columnTurno.HeaderText = "Turno"
+        columnTurno.Width = 80
+        columnTurno.ReadOnly = True
+        table.GridColumnStyles.Add(columnTurno)
 
-        Dim column1ID1 As New DataGridTextBoxColumn
-        column1ID1.MappingName = ("Caseta")
-        column1ID1.HeaderText = "Caseta"
-        column1ID1.Width = 75
-        column1ID1.ReadOnly = True
-        table.GridColumnStyles.Add(column1ID1)
+        Dim columnCaseta As New DataGridTextBoxColumn
+        columnCaseta.MappingName = ("Caseta")
+        columnCaseta.HeaderText = "Caseta"
+        columnCaseta.Width = 75
+        columnCaseta.ReadOnly = True
+        table.GridColumnStyles.Add(columnCaseta)
 
-        Dim column11I2D12 As New DataGridTextBoxColumn
-        column11I2D12.MappingName = ("Tramo")
-        column11I2D12.HeaderText = "Tramo"
-        column11I2D12.Width = 75
-        column11I2D12.ReadOnly = True
-        table.GridColumnStyles.Add(column11I2D12)
+        Dim columnTramo As New DataGridTextBoxColumn
+        columnTramo.MappingName = ("Tramo")
+        columnTramo.HeaderText = "Tramo"
+        columnTramo.Width = 75
+        columnTramo.ReadOnly = True
+        table.GridColumnStyles.Add(columnTramo)
 
-        Dim column13I24D2 As New DataGridTextBoxColumn
-        column13I24D2.MappingName = ("Carril")
-        column13I24D2.HeaderText = "Carril"
-        column13I24D2.Width = 75
-        column13I24D2.ReadOnly = True
-        table.GridColumnStyles.Add(column13I24D2)
+        Dim columnCarril As New DataGridTextBoxColumn
+        columnCarril.MappingName = ("Carril")
+        columnCarril.HeaderText = "Carril"
+        columnCarril.Width = 75
+        columnCarril.ReadOnly = True
+        table.GridColumnStyles.Add(columnCarril)
 
-        Dim column14D1I11 As New DataGridTextBoxColumn
-        column14D1I11.MappingName = ("Cuerpo")
-        column14D1I11.HeaderText = "Cuerpo"
-        column14D1I11.Width = 75
-        column14D1I11.ReadOnly = True
-        table.GridColumnStyles.Add(column14D1I11)
+        Dim columnCuerpo As New DataGridTextBoxColumn
+        columnCuerpo.MappingName = ("Cuerpo")
+        columnCuerpo.HeaderText = "Cuerpo"
+        columnCuerpo.Width = 75
+        columnCuerpo.ReadOnly = True
+        table.GridColumnStyles.Add(columnCuerpo)
 
-        Dim column124D11 As New DataGridTextBoxColumn
-        column124D11.MappingName = ("Usuario")
-        column124D11.HeaderText = "Usuario"
-        column124D11.Width = 75
-        column124D11.ReadOnly = True
-        table.GridColumnStyles.Add(column124D11)
+        Dim columnUsuario As New DataGridTextBoxColumn
+        columnUsuario.MappingName = ("Usuario")
+        columnUsuario.HeaderText = "Usuario"
+        columnUsuario.Width = 75
+        columnUsuario.ReadOnly = True
+        table.GridColumnStyles.Add(columnUsuario)
 
-        Dim column3I4 As New DataGridTextBoxColumn
-        column3I4.MappingName = ("FechaInicio")
-        column3I4.HeaderText = "FechaInicio"
-        column3I4.Width = 75
-        column3I4.ReadOnly = True
-        table.GridColumnStyles.Add(column3I4)
+        Dim columnFechaInicio As New DataGridTextBoxColumn
+        columnFechaInicio.MappingName = ("FechaInicio")
+        columnFechaInicio.HeaderText = "FechaInicio"
+        columnFechaInicio.Width = 75
+        columnFechaInicio.ReadOnly = True
+        table.GridColumnStyles.Add(columnFechaInicio)
 
-        Dim column3I4F1 As New DataGridTextBoxColumn
-        column3I4F1.MappingName = ("HoraInicio")
-        column3I4F1.HeaderText = "HoraInicio"
-        column3I4F1.Width = 80
-        column3I4F1.ReadOnly = True
-        table.GridColumnStyles.Add(column3I4F1)
+        Dim columnHoraInicio As New DataGridTextBoxColumn
+        columnHoraInicio.MappingName = ("HoraInicio")
+        columnHoraInicio.HeaderText = "HoraInicio"
+        columnHoraInicio.Width = 80
+        columnHoraInicio.ReadOnly = True
+        table.GridColumnStyles.Add(columnHoraInicio)
 
-        Dim column3I4F12 As New DataGridTextBoxColumn
-        column3I4F12.MappingName = ("FechaFin")
-        column3I4F12.HeaderText = "FechaFin"
-        column3I4F12.Width = 80
-        column3I4F12.ReadOnly = True
-        table.GridColumnStyles.Add(column3I4F12)
+        Dim columnFechaFin As New DataGridTextBoxColumn
+        columnFechaFin.MappingName = ("FechaFin")
+        columnFechaFin.HeaderText = "FechaFin"
+        columnFechaFin.Width = 80
+        columnFechaFin.ReadOnly = True
+        table.GridColumnStyles.Add(columnFechaFin)
 
-        Dim column3I4F13 As New DataGridTextBoxColumn
-        column3I4F13.MappingName = ("HoraFin")
-        column3I4F13.HeaderText = "HoraFin "
-        column3I4F13.Width = 75
-        column3I4F13.ReadOnly = True
-        table.GridColumnStyles.Add(column3I4F13)
+        Dim columnHoraFin As New DataGridTextBoxColumn
+        columnHoraFin.MappingName = ("HoraFin")
+        columnHoraFin.HeaderText = "HoraFin "
+        columnHoraFin.Width = 75
+        columnHoraFin.ReadOnly = True
+        table.GridColumnStyles.Add(columnHoraFin)
 
 
-        Dim column3I4F14 As New DataGridTextBoxColumn
-        column3I4F14.MappingName = ("Modo")
-        column3I4F14.HeaderText = "Modo "
-        column3I4F14.Width = 75
-        column3I4F14.ReadOnly = True
-        table.GridColumnStyles.Add(column3I4F14)
+        Dim columnModo As New DataGridTextBoxColumn
+        columnModo.MappingName = ("Modo")
+        columnModo.HeaderText = "Modo "
+        columnModo.Width = 75
+        columnModo.ReadOnly = True
+        table.GridColumnStyles.Add(columnModo)
 
-        Dim column3I4F15 As New DataGridTextBoxColumn
-        column3I4F15.MappingName = ("Estatus")
-        column3I4F15.HeaderText = "Estatus "
-        column3I4F15.Width = 75
-        column3I4F15.ReadOnly = True
-        table.GridColumnStyles.Add(column3I4F15)
+        Dim columnEstatus As New DataGridTextBoxColumn
+        columnEstatus.MappingName = ("Estatus")
+        columnEstatus.HeaderText = "Estatus "
+        columnEstatus.Width = 75
+        columnEstatus.ReadOnly = True
+        table.GridColumnStyles.Add(columnEstatus)
 
         ' Set other properties.        
         table.AlternatingBackColor = Color.OldLace
@@ -346,7 +346,7 @@ Partial Public Class frmRemoto
             ' each lane shows its latest shift. Body 'A'/'B' becomes a direction name, OperacionID
             ' 1 to 4 becomes a mode name, and a FechaFin of '2000-01-01' marks the shift as still
             ' open.
-            Dim consultaRandon As String = "Select DT.Consecutivo As ID,DT.TurnoID as Turno,
+            Dim consultaTurno As String = "Select DT.Consecutivo As ID,DT.TurnoID as Turno,
             CONCAT(DT.UsuarioID,'-',US.Nombre,US.ApellidoPaterno,
             Us.ApellidoMaterno) as Usuario,DT.CarrilID as Carril,
             CASE WHEN DT.cuerpo='A' THEN 'Maravatio'
@@ -367,33 +367,33 @@ DT.FechaOperacion as FechaInicio,DT.HoraInicio,
             from DetalleTurno DT INNER JOIN usuario US On US.UsuarioID=DT.UsuarioID 
              where DT.CarrilID=" & Rw("CarrilID") & " And DT.Cuerpo ='" & Rw("Cuerpo") & "' And DT.CasetaID=" & NumPlaza & " 
             And DT.Consecutivo = (Select Max(Consecutivo) From DetalleTurno where CarrilID=" & Rw("CarrilID") & " And Cuerpo ='" & Rw("Cuerpo") & "' And CasetaID=" & NumPlaza & ");"
-            Dim DTResultadoRandom As New DataSet
-            DTResultadoRandom.Clear()
-            DTResultadoRandom = _transacciones.ObtenerFuenteDeDatos(consultaRandon)
-            If EsFuenteDatosValido(DTResultadoRandom) Then
+            Dim DTResultadoTurno As New DataSet
+            DTResultadoTurno.Clear()
+            DTResultadoTurno = _transacciones.ObtenerFuenteDeDatos(consultaTurno)
+            If EsFuenteDatosValido(DTResultadoTurno) Then
                 ' Overwritten on every lane that returns rows, so it shows the count of the last
                 ' such lane.
-                lblFilasCarril.Text = "Filas encontradas: " & DTResultadoRandom.Tables(0).Rows.Count
-                For CuentaRadom As Integer = 0 To DTResultadoRandom.Tables(0).Rows.Count - 1
+                lblFilasCarril.Text = "Filas encontradas: " & DTResultadoTurno.Tables(0).Rows.Count
+                For CuentaTurno As Integer = 0 To DTResultadoTurno.Tables(0).Rows.Count - 1
                     dgvTurno.Rows.Add()
                     ' Cell indexes 0 to 13 assume this exact column order in dgvTurno.
-                    dgvTurno.Rows(FilaID).Cells(0).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("ID")
-                    dgvTurno.Rows(FilaID).Cells(1).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Turno")
-                    dgvTurno.Rows(FilaID).Cells(2).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Usuario")
-                    dgvTurno.Rows(FilaID).Cells(3).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Carril")
-                    dgvTurno.Rows(FilaID).Cells(4).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Sentido")
-                    dgvTurno.Rows(FilaID).Cells(5).Value = DateTime.Parse(DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("FechaInicio")).ToString("yyyy-MM-dd")
-                    dgvTurno.Rows(FilaID).Cells(6).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("HoraInicio")
-                    dgvTurno.Rows(FilaID).Cells(7).Value = Date.Parse(DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("FechaFin")).ToString("yyyy-MM-dd")
-                    dgvTurno.Rows(FilaID).Cells(8).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("HoraFin")
-                    dgvTurno.Rows(FilaID).Cells(9).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Modo")
-                    dgvTurno.Rows(FilaID).Cells(10).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Estatus").ToString
+                    dgvTurno.Rows(FilaID).Cells(0).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("ID")
+                    dgvTurno.Rows(FilaID).Cells(1).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Turno")
+                    dgvTurno.Rows(FilaID).Cells(2).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Usuario")
+                    dgvTurno.Rows(FilaID).Cells(3).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Carril")
+                    dgvTurno.Rows(FilaID).Cells(4).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Sentido")
+                    dgvTurno.Rows(FilaID).Cells(5).Value = DateTime.Parse(DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("FechaInicio")).ToString("yyyy-MM-dd")
+                    dgvTurno.Rows(FilaID).Cells(6).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("HoraInicio")
+                    dgvTurno.Rows(FilaID).Cells(7).Value = Date.Parse(DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("FechaFin")).ToString("yyyy-MM-dd")
+                    dgvTurno.Rows(FilaID).Cells(8).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("HoraFin")
+                    dgvTurno.Rows(FilaID).Cells(9).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Modo")
+                    dgvTurno.Rows(FilaID).Cells(10).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Estatus").ToString
                     ' The button offers the opposite of the current status: a closed lane shows
                     ' ABRIR, an open one CERRAR.
-                    dgvTurno.Rows(FilaID).Cells(11).Value = IIf(DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Estatus").ToString = "Cerrado", "ABRIR", "CERRAR")
-                    dgvTurno.Rows(FilaID).Cells(12).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("FechaCierre").ToString
+                    dgvTurno.Rows(FilaID).Cells(11).Value = IIf(DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Estatus").ToString = "Cerrado", "ABRIR", "CERRAR")
+                    dgvTurno.Rows(FilaID).Cells(12).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("FechaCierre").ToString
                     ' Keeps the raw body letter, while cell 4 holds only the direction name.
-                    dgvTurno.Rows(FilaID).Cells(13).Value = DTResultadoRandom.Tables(0).Rows(CuentaRadom).Item("Cuerpo").ToString
+                    dgvTurno.Rows(FilaID).Cells(13).Value = DTResultadoTurno.Tables(0).Rows(CuentaTurno).Item("Cuerpo").ToString
                     FilaID += 1
                 Next
             End If
