@@ -81,7 +81,7 @@ Partial Public Class frmRemoto
 
     End Function
 
-    Private Sub ObtenerFilaGridAlarmaT(proceso As String)
+    Private Sub ObtenerFilaGridRetiros(proceso As String)
 
         Try
             Dim fila = dgvRetiros.CurrentCell.RowIndex
@@ -374,8 +374,8 @@ Partial Public Class frmRemoto
         Dim ahora As Date = Now
 
         lblFecha.Text = ahora.ToLongDateString & Space(1) & ahora.ToString("HH:mm:ss")
-        _conteto += 1
-        If _conteto > 10 Then _conteto = 0
+        _conteoSaldo += 1
+        If _conteoSaldo > 10 Then _conteoSaldo = 0
 
         _conteoEnviaEmail += 1
         If _conteoEnviaEmail > _tiempoEnvio Then
@@ -449,8 +449,8 @@ Partial Public Class frmRemoto
     Private Sub tmrSincronizacion_Tick(sender As Object, e As EventArgs) Handles tmrSincronizacion.Tick
         If Not _cargado Then Return
         If _detener Then Return
-        _conteto2 += 1
-        Select Case _conteto2
+        _conteoSincronizacion += 1
+        Select Case _conteoSincronizacion
             Case 10
                 MostrarPanel(0)
             Case 20
@@ -466,7 +466,7 @@ Partial Public Class frmRemoto
             Case 70
                 MostrarPanel(6)
             Case Is > 75
-                _conteto2 = 0
+                _conteoSincronizacion = 0
         End Select
     End Sub
 
@@ -475,14 +475,14 @@ Partial Public Class frmRemoto
         Dim imagenAnterior As Image = PictureSincronizar.Image
         If Not _detener Then
             _detener = True
-            _conteto2 = 0
+            _conteoSincronizacion = 0
             tmrSincronizacion.Stop()
             PictureSincronizar.Image = Image.FromFile(IO.Path.Combine(Environment.CurrentDirectory, "stopGif.gif"))
         Else
             Application.DoEvents()
             PictureSincronizar.Image = Image.FromFile(IO.Path.Combine(Environment.CurrentDirectory, "sincroniza.gif"))
             Application.DoEvents()
-            _conteto2 = 0
+            _conteoSincronizacion = 0
             tmrSincronizacion.Start()
             _detener = False
         End If
@@ -502,13 +502,13 @@ Partial Public Class frmRemoto
 
     End Sub
 
-    Private Sub dgvAlarma_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRetiros.CellClick
+    Private Sub dgvRetiros_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRetiros.CellClick
         If Me.dgvRetiros Is Nothing Then Return
 
         If Me.dgvRetiros.RowCount <= 0 Then Return
         If e.ColumnIndex < 2 Then Return
         Dim name = CType(Me.dgvRetiros.Columns(e.ColumnIndex), System.Windows.Forms.DataGridViewColumn).Name
-        ObtenerFilaGridAlarmaT(name)
+        ObtenerFilaGridRetiros(name)
 
     End Sub
 
@@ -528,11 +528,11 @@ Partial Public Class frmRemoto
     Private Sub tmrVIgencia_Tick(sender As Object, e As EventArgs) Handles tmrVIgencia.Tick
 
         If Not _cargado Then Return
-        _contetoVigencia += 1
-        If _contetoVigencia > _tiempoCaducados Then
+        _conteoVigencia += 1
+        If _conteoVigencia > _tiempoCaducados Then
             ProcesarCaducados()
             ProcesarCaducadosSolicitudCarril()
-            _contetoVigencia = 0
+            _conteoVigencia = 0
         End If
 
     End Sub

@@ -78,10 +78,10 @@ Partial Public Class frmRemoto
     End Sub
     Dim _frmAviso As frmAviso = New frmAviso
     Dim _datosAviso As Negocio.Excepciones = Negocio.Excepciones.Instance()
-    Dim _conteto As Integer = 0
-    Dim _conteto2 As Integer = 0
+    Dim _conteoSaldo As Integer = 0
+    Dim _conteoSincronizacion As Integer = 0
     Dim _conteoEnviaEmail As Integer = 0
-    Dim _contetoVigencia As Integer = 0
+    Dim _conteoVigencia As Integer = 0
     Dim _emailemisor As String = ""
     Dim _remitente As String = ""
     Dim _pswRemitente As String = ""
@@ -121,10 +121,10 @@ Partial Public Class frmRemoto
         tmrVIgencia.Start()
         CargarDatosEmail()
         CargarAntena()
-        ' Listens on UDP port 20145; messages reach EscucharUPD through the DataArrival handler
+        ' Listens on UDP port 20145; messages reach EscucharUDP through the DataArrival handler
         ' added on the next line.
         _udp.UDP_Listen(20145)
-        AddHandler _udp.DataArrival, AddressOf EscucharUPD
+        AddHandler _udp.DataArrival, AddressOf EscucharUDP
         _cargado = True
         tmrSocket.Start()
         tmrServidor.Start()
@@ -146,7 +146,7 @@ Partial Public Class frmRemoto
     ''' The buffer holds one message at a time; a new message is stored only after the previous one
     ''' has been read through Msjudp.
     ''' </summary>
-    Private Sub EscucharUPD(ByVal valor As String)
+    Private Sub EscucharUDP(ByVal valor As String)
         Try
             ' Blocks the calling thread until Msjudp empties _msjudp; a message is never
             ' overwritten unread.

@@ -473,7 +473,7 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
                 saldos = ventas - retiros
                 ' Refreshes _topeMaximoRetiro for this lane before the comparison, when per-lane
                 ' limits are enabled.
-                ObtenerTopeMaxicoRetiro(row.Item("Carril"))
+                ObtenerTopeMaximoRetiro(row.Item("Carril"))
                 If saldos > _topeMaximoRetiro Then
                     dgvRetiros.Rows.Add()
                     dgvRetiros.Rows(contador).Cells(0).Value = row.Item("ID")
@@ -507,7 +507,7 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
     ''' Loads the lane's limit only when _topeMaximoPorCarril is 1. Otherwise, or when no
     ''' non-exclusive lane row comes back, _topeMaximoRetiro keeps whatever value it already had.
     ''' </summary>
-    Private Sub ObtenerTopeMaxicoRetiro(ByVal carrilID As Integer)
+    Private Sub ObtenerTopeMaximoRetiro(ByVal carrilID As Integer)
         If _topeMaximoPorCarril = 1 Then
             Dim sqlCuerpo = "SELECT IFNULL(TopeRetiro,0) AS TopeRetiro FROM Carril WHERE CarrilID=" & carrilID & " AND EsExclusivo=0;"
             Dim _dataSetDatosCarril = New DataSet
