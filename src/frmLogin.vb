@@ -136,7 +136,6 @@ Public Class frmLogin
 
     Private Sub btnEntrar_Click(sender As Object, e As EventArgs) Handles btnEntrar.Click
         txtEstatus.Text = String.Empty
-        Dim bandrenglon As Boolean = True
         If txtUsr.Text.Length <= 0 Then
             txtEstatus.Text = "campo vació."
             txtUsr.Focus()

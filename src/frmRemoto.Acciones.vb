@@ -73,8 +73,6 @@ Partial Public Class frmRemoto
             Dim carril As Integer = 0
             Dim cuerpo As String = ""
             Dim usuarioID As Integer = CInt(lblUsuario.Text)
-            Dim importeFondo As Integer = 0
-            Dim turnoActual As Integer = 0
 
             If index >= 0 Then
                 Select Case proceso
@@ -83,7 +81,6 @@ Partial Public Class frmRemoto
                         Dim _carril As New frmCarril(_dataSetPrefijo)
                         Dim _fechaFin As Date = Nothing
                         Dim _importeFondo As Decimal = 0
-                        Dim _existeFondo As Boolean = False
                         Dim _fechaInicio As Date
                         Dim _horaInicio As String
                         Dim _turno As Integer = 0
@@ -110,9 +107,6 @@ Partial Public Class frmRemoto
                         dgvCarril.CurrentCell = dgvCarril.Rows(index).Cells("CUsuario")
                         Dim UN As String = dgvCarril.CurrentCell.Value
                         usuarioID = UN.Substring(0, UN.IndexOf("-"))
-                        Dim tiempoRestante As Long = DateDiff(DateInterval.Minute, Now, _fechaFin)
-                        If tiempoRestante > 0 Then
-                        End If
 
                         _consulta = "SELECT Importe from Operacion where CasetaID=" & lblPlazaID.Text & " And carrilId = " & CStr(carril) & " And cuerpo ='" & cuerpo & "' And FechaOperacion='" & _fechaInicio.ToString("yyyy-MM-dd") & "' And HoraInicio='" & _horaInicio & "' And TipoOperacion ='FONDO';"
                         _ex = _transacciones.Suma(_consulta, _importeFondo)
@@ -205,7 +199,6 @@ Partial Public Class frmRemoto
             Dim carril As Integer = 0
             Dim cuerpo As String = ""
             Dim usuarioID As Integer = CInt(lblUsuario.Text)
-            Dim _fondoInicial As Integer = 0
             Dim _tipoAccion As String = ""
             Dim _fechaReloj As Date
             Dim _horaReloj As String = ""

@@ -14,15 +14,10 @@ Partial Public Class frmRemoto
 
 
             Dim fila = dgvEstatusDispositivos.CurrentCell.RowIndex
-            Dim banderaSistema As Integer
 
             Dim carrilID = 0
             Dim cuerpo = ""
             Dim userLogged As Integer = lblUsuario.Text
-            Dim usuarioID As Integer = 0
-            Dim nombre As String = ""
-            Dim rfc As String = ""
-            Dim validaFechaSistema = CDate("2000-01-01 00:00:00")
             If fila < 0 Then Return
 
             Select Case proceso
@@ -85,16 +80,10 @@ Partial Public Class frmRemoto
 
         Try
             Dim fila = dgvRetiros.CurrentCell.RowIndex
-            Dim banderaSistema As Integer
 
             Dim carrilID = 0
             Dim cuerpo = ""
             Dim userLogged As Integer = lblUsuario.Text
-            Dim usuarioID As Integer = 0
-            Dim nombre As String = ""
-            Dim rfc As String = ""
-            Dim validaFechaSistema As String = ""
-            Dim cr As Integer = 0
 
             If fila < 0 Then Return
 
@@ -114,7 +103,6 @@ Partial Public Class frmRemoto
                     dgvRetiros.CurrentCell = dgvRetiros.Rows(fila).Cells(4)
                     cuerpo = dgvRetiros.CurrentCell.Value
                     dgvRetiros.CurrentCell = dgvRetiros.Rows(fila).Cells(9)
-                    Dim importeCalculado As Decimal
                     frmRetiro.txtImporte.Text = dgvRetiros.CurrentCell.Value
 
                     If frmRetiro.ShowDialog() <> DialogResult.OK Then Return

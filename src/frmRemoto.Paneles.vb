@@ -205,7 +205,6 @@ ON dt.UsuarioID=us.UsuarioID
 
         lblFilasCarril.Text = "Filas encontradas: " & _dataSet.Tables(0).Rows.Count()
         Dim contador = 0
-        Dim Mensaje = ""
         ' The grid is cleared first because contador indexes both the grid rows and the table
         ' rows, and the two must stay aligned.
         If dgvIndidencias IsNot Nothing Then
@@ -214,7 +213,6 @@ ON dt.UsuarioID=us.UsuarioID
             End If
         End If
         For Each row As DataRow In _dataSet.Tables(0).Rows
-            contador += 0
             dgvIndidencias.Rows.Add()
             dgvIndidencias.Rows(contador).Cells(0).Value = _dataSet.Tables(0).Rows(contador).Item("ID")
             dgvIndidencias.Rows(contador).Cells(1).Value = _dataSet.Tables(0).Rows(contador).Item("CarrilID")
@@ -268,8 +266,6 @@ FROM estadodispositivos ORDER BY 1;"
             End If
 
             lblFilasCarril.Text = "Filas encontradas: " & _dataSet.Tables(0).Rows.Count()
-            Dim contador = 0
-            Dim Mensaje = ""
             If dgvEstatusDispositivos IsNot Nothing Then
                 If dgvEstatusDispositivos.Rows.Count > 0 Then
                     ' The grid is unbound before the new table is bound.
@@ -414,7 +410,6 @@ where DT.FechaOperacion >='" & maximaFechaVerificacion.ToString("yyyy-MM-dd") & 
         ' Cash sales, floats and withdrawals are summed per shift, matched on date, start time,
         ' shift, lane and body.
         For Each row As DataRow In _dataSet.Tables(0).Rows
-            contador += 0
             carril = row.Item("Carril").ToString
             cuerpo = row.Item("Cuerpo").ToString
             turnoID = row.Item("Turno").ToString
