@@ -73,16 +73,16 @@ Public Class frmCarril
 
         ' Column 0 of the selected row holds the operation code: 4 asks for an amount and 16 is a
         ' tag charge.
-        Dim _cr As Integer = CInt(drv.Row.Item(0).ToString())
+        Dim tipoAccionID As Integer = CInt(drv.Row.Item(0).ToString())
 
         ' Code 16 needs a lookup that found the tag with status VALIDO; otherwise the dialog stays
         ' open with a message.
-        If _cr = 16 And Not _tlpActivo Then
+        If tipoAccionID = 16 And Not _tlpActivo Then
             txtMsj.Text = "No se puede realizar cobroTag no Válido." & vbNewLine &
                               "Favor de intentar nuevamente."
             Return
         End If
-        If _cr = 16 And _tlpActivo And txtTagID.Text = "" Then
+        If tipoAccionID = 16 And _tlpActivo And txtTagID.Text = "" Then
             txtMsj.Text = "No se puede realizar cobroTag no Válido." & vbNewLine &
                               "Favor de intentar nuevamente."
             Return
@@ -90,13 +90,12 @@ Public Class frmCarril
 
         _cancelar = False
 
-        ' Me is needed here because the local Integer _cr above hides the public String field _cr.
-        Me._cr = cboOperacion.SelectedValue
+        _cr = cboOperacion.SelectedValue
         _importe = txtFondoInicial.Text
         _iD = lblID.Text
 
         ' For a tag charge the caller gets the tag number in _msj instead of the typed message.
-        If _cr = 16 And _tlpActivo And txtTagID.Text.Length > 0 Then
+        If tipoAccionID = 16 And _tlpActivo And txtTagID.Text.Length > 0 Then
             _msj = txtTagID.Text
         Else
             _msj = txtMsj.Text
@@ -184,16 +183,16 @@ END as TipoTag,Clase,SALDO as Saldo  from Toll where NUMTAR='" + (txtTagID.Text 
         End If
         txtMsj.Text = ""
         txtTagID.Text = ""
-        Dim _cr As Integer = CInt(drv.Row.Item(0).ToString())
+        Dim tipoAccionID As Integer = CInt(drv.Row.Item(0).ToString())
 
-        If _cr = 4 Then
+        If tipoAccionID = 4 Then
             txtFondoInicial.Visible = True
             lblImporte.Visible = True
         Else
             txtFondoInicial.Visible = False
             lblImporte.Visible = False
         End If
-        If _cr = 16 Then
+        If tipoAccionID = 16 Then
             PanelTag.Visible = True
         Else
             PanelTag.Visible = False
@@ -210,34 +209,34 @@ END as TipoTag,Clase,SALDO as Saldo  from Toll where NUMTAR='" + (txtTagID.Text 
     End Sub
 
     Private Function ObtenerSoloLetras(ByVal Texto As String) As String
-        Dim operacion As String = ""
+        Dim letras As String = ""
         Try
 
             For Each letra In Texto
                 If Not IsNumeric(letra) Then
-                    operacion &= letra
+                    letras &= letra
                 End If
             Next
-            Return operacion
+            Return letras
         Catch ex As Exception
-            Return operacion
+            Return letras
         End Try
     End Function
 
     Public Function ObtenerPosFijo(ByVal prefijo As String) As String
         Dim dataRowR As DataRow()
-        Dim descuento As String = ""
+        Dim posFijo As String = ""
 
         Try
             ' Only active rows count and the first match wins. No match or an error gives "".
             dataRowR = _dataSetPrefijo.Tables(0).Select("PreFijo='" & prefijo.Trim & "' And Activo=True")
 
             If dataRowR.Length > 0 Then
-                descuento = dataRowR(0).Item("PosFijo").ToString
+                posFijo = dataRowR(0).Item("PosFijo").ToString
             End If
-            Return descuento
+            Return posFijo
         Catch ex As Exception
-            Return descuento
+            Return posFijo
         Finally
 
         End Try

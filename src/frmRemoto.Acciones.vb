@@ -209,12 +209,12 @@ Partial Public Class frmRemoto
                     Case "btnImpresion"
 
                     Case "dgvAccion"
-                        Dim _carril As New frmTurno(Me)
+                        Dim _frmTurno As New frmTurno(Me)
                         'ID Y Turno
                         dgvTurno.CurrentCell = dgvTurno.Rows(index).Cells("ID")
 
                         '18JUN2019
-                        _carril.lblID.Text = dgvTurno.CurrentCell.Value
+                        _frmTurno.lblID.Text = dgvTurno.CurrentCell.Value
 
                         'carril
                         dgvTurno.CurrentCell = dgvTurno.Rows(index).Cells("Carril")
@@ -226,7 +226,7 @@ Partial Public Class frmRemoto
 
                         'Estatus
                         dgvTurno.CurrentCell = dgvTurno.Rows(index).Cells("dgvAccion")
-                        _carril.lblTipoOperacion.Text = dgvTurno.CurrentCell.Value
+                        _frmTurno.lblTipoOperacion.Text = dgvTurno.CurrentCell.Value
                         _tipoAccion = dgvTurno.CurrentCell.Value
 
                         'usuarioID CR
@@ -332,34 +332,34 @@ Partial Public Class frmRemoto
                             Exit Sub
                         End If
 
-                        _carril.cboCR.DataSource = _dataSet.Tables(0)
-                        _carril.cboCR.ValueMember = "UsuarioID" 'CR  es el indice del DTC
-                        _carril.cboCR.DisplayMember = "Usuario"
-                        _carril.cboCR.SelectedValue = usuarioTurnoActualID
+                        _frmTurno.cboCR.DataSource = _dataSet.Tables(0)
+                        _frmTurno.cboCR.ValueMember = "UsuarioID" 'CR  es el indice del DTC
+                        _frmTurno.cboCR.DisplayMember = "Usuario"
+                        _frmTurno.cboCR.SelectedValue = usuarioTurnoActualID
 
-                        _carril.txtFondoInicial.Text = 0
+                        _frmTurno.txtFondoInicial.Text = 0
 
-                        _carril.lblCRActual.Text = usuarioTurnoActualID
-                        If _carril.cboCR.SelectedIndex < 0 And _carril.cboCR.Items.Count > 0 Then
-                            _carril.cboCR.SelectedIndex = 0
+                        _frmTurno.lblCRActual.Text = usuarioTurnoActualID
+                        If _frmTurno.cboCR.SelectedIndex < 0 And _frmTurno.cboCR.Items.Count > 0 Then
+                            _frmTurno.cboCR.SelectedIndex = 0
                         End If
 
-                        _carril.ShowDialog()
+                        _frmTurno.ShowDialog()
 
-                        If _carril._cancelar = True Then
+                        If _frmTurno._cancelar = True Then
                             ActivarSincronizacion()
                             Exit Sub
                         End If
 
                         'Obtener el TipoOperacionID
-                        _consulta = "SELECT TipoAccionID FROM tipoaccion where Descripcion='" & _carril.lblTipoOperacion.Text & "'"
+                        _consulta = "SELECT TipoAccionID FROM tipoaccion where Descripcion='" & _frmTurno.lblTipoOperacion.Text & "'"
                         Dim _dsTA As New DataSet
                         _dsTA = _transacciones.ObtenerFuenteDeDatosMYSQL(_consulta)
                         Dim TipoOperacionID As Integer = 0
                         If _transacciones.EsFuenteDatosValido(_dsTA) Then
                             TipoOperacionID = _dsTA.Tables(0).Rows(0).Item(0).ToString
                         End If
-                        AbreCierraTurno(_carril._iD, _carril._cr, _carril._importe, carril, cuerpo, usuarioID, TipoOperacionID, "NA")
+                        AbreCierraTurno(_frmTurno._iD, _frmTurno._cr, _frmTurno._importe, carril, cuerpo, usuarioID, TipoOperacionID, "NA")
                     Case "Estatus"
                 End Select
             End If

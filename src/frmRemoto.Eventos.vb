@@ -37,9 +37,9 @@ Partial Public Class frmRemoto
                     Dim alarmasID As String = 0
                     Dim tituloAlarma = "Bitacora de estatus de " + dispositivo
                     ObtenerAlarmaID(dispositivo, alarmasID)
-                    Dim cr = "select Fecha,Hora,TurnoID,CasetaID,CarrilID,Descripcion from DetalleAlarma where Fecha<='" + horaFinActual.ToString("yyyy-MM-dd") + "' And TIMESTAMP(Fecha,Hora) >='" + horaFinAnterior.ToString("yyyy-MM-dd HH:mm:ss") + "' And AlarmaID In (" + alarmasID + ") order by Consecutivo desc;"
+                    Dim consulta = "select Fecha,Hora,TurnoID,CasetaID,CarrilID,Descripcion from DetalleAlarma where Fecha<='" + horaFinActual.ToString("yyyy-MM-dd") + "' And TIMESTAMP(Fecha,Hora) >='" + horaFinAnterior.ToString("yyyy-MM-dd HH:mm:ss") + "' And AlarmaID In (" + alarmasID + ") order by Consecutivo desc;"
                     Dim alarmas As DataSet = New DataSet
-                    alarmas = _transacciones.ObtenerFuenteDeDatosMYSQL(cr)
+                    alarmas = _transacciones.ObtenerFuenteDeDatosMYSQL(consulta)
                     If Not _transacciones.EsFuenteDatosValido(alarmas) Then
                         lblFilasCarril.Text = "Alarma no encontrada en los ultimos 5 minutos."
                         Return
@@ -96,8 +96,8 @@ Partial Public Class frmRemoto
                     dgvRetiros.CurrentCell = dgvRetiros.Rows(fila).Cells(0)
                     Dim id As Integer = dgvRetiros.CurrentCell.Value
                     dgvRetiros.CurrentCell = dgvRetiros.Rows(fila).Cells(2)
-                    Dim turnoID As String = dgvRetiros.CurrentCell.Value
-                    Dim tempID = turnoID.Substring(0, turnoID.IndexOf("-"))
+                    Dim usuarioCR As String = dgvRetiros.CurrentCell.Value
+                    Dim cr = usuarioCR.Substring(0, usuarioCR.IndexOf("-"))
                     dgvRetiros.CurrentCell = dgvRetiros.Rows(fila).Cells(3)
                     carrilID = dgvRetiros.CurrentCell.Value
                     dgvRetiros.CurrentCell = dgvRetiros.Rows(fila).Cells(4)
@@ -108,7 +108,7 @@ Partial Public Class frmRemoto
                     If frmRetiro.ShowDialog() <> DialogResult.OK Then Return
 
                     Dim tipoAccionID As Integer = 4
-                    AbreCierraTurno(id, tempID, frmRetiro._importe, carrilID, cuerpo, userLogged, tipoAccionID, "NA")
+                    AbreCierraTurno(id, cr, frmRetiro._importe, carrilID, cuerpo, userLogged, tipoAccionID, "NA")
 
                 Case Else
 
@@ -374,11 +374,11 @@ Partial Public Class frmRemoto
             ds = _transacciones.ObtenerFuenteDeDatosMYSQL(_consulta)
             If Not _transacciones.EsFuenteDatosValido(ds) Then Return
 
-            Dim sql = New Correo
+            Dim correo = New Correo
             For Each row As DataRow In ds.Tables(0).Rows
                 _asunto = "Incidencia: " & row("Dispositivo").ToString()
                 _msj = "Notificación de incidencia presentada en la plaza de cobro: " & row("CasetaID").ToString & " Carril: " & row("CarrilID").ToString & " sentido:" & row("Cuerpo").ToString & " Causa: " & row("Descripcion").ToString()
-                If _enviaEmail = 1 Then sql.Enviar(_remitente, _pswRemitente, _emailemisor, _asunto, _msj)
+                If _enviaEmail = 1 Then correo.Enviar(_remitente, _pswRemitente, _emailemisor, _asunto, _msj)
 
             Next
         End If
@@ -619,9 +619,9 @@ Partial Public Class frmRemoto
         Try
             If _conteoServidor > _tiempoSincronizacion Then
                 _conteoServidor = 0
-                Dim cr As String = "Select * from estadodispositivos where ID=15"
+                Dim consulta As String = "Select * from estadodispositivos where ID=15"
                 Dim ds As DataSet = New DataSet
-                ds = _transacciones.ObtenerFuenteDeDatos(cr)
+                ds = _transacciones.ObtenerFuenteDeDatos(consulta)
                 If Not EsFuenteDatosValido(ds) Then Return
 
                 Dim segundos As Integer = DateDiff(DateInterval.Second, ds.Tables(0).Rows(0)("Fecha"), Now)
