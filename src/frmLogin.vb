@@ -3,22 +3,22 @@ Public Class frmLogin
     Private _transacciones As Transacciones
     Private _fila() As DataRow = Nothing
     Private Function ObtenerCadenaBase() As String
-        Dim dsREad As New DataSet
-        Dim viewREad As New DataView
+        Dim dsRead As New DataSet
+        Dim viewRead As New DataView
         Try
-            Dim strrNomDocumento As String = My.Application.Info.DirectoryPath & "\Conexion.XML"
-            dsREad.ReadXml(strrNomDocumento, XmlReadMode.Auto)
+            Dim strNomDocumento As String = My.Application.Info.DirectoryPath & "\Conexion.XML"
+            dsRead.ReadXml(strNomDocumento, XmlReadMode.Auto)
 
-            viewREad.Table = dsREad.Tables(0)
+            viewRead.Table = dsRead.Tables(0)
 
-            Dim filas As Integer = viewREad.Count
+            Dim filas As Integer = viewRead.Count
             If filas <= 0 Then
                 Return "No config"
             End If
 
             Dim CadenaBase As String
 
-            CadenaBase = viewREad.Item(0).Row(0).ToString.Trim + ";" + viewREad.Item(0).Row(1).ToString.Trim + ";" + viewREad.Item(0).Row(2).ToString.Trim + ";" + viewREad.Item(0).Row(3).ToString.Trim + ";" + viewREad.Item(0).Row(4).ToString.Trim + ";" + viewREad.Item(0).Row(5).ToString.Trim
+            CadenaBase = viewRead.Item(0).Row(0).ToString.Trim + ";" + viewRead.Item(0).Row(1).ToString.Trim + ";" + viewRead.Item(0).Row(2).ToString.Trim + ";" + viewRead.Item(0).Row(3).ToString.Trim + ";" + viewRead.Item(0).Row(4).ToString.Trim + ";" + viewRead.Item(0).Row(5).ToString.Trim
 
             Return CadenaBase
         Catch ex As Exception

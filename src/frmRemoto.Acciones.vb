@@ -105,8 +105,8 @@ Partial Public Class frmRemoto
                         dgvCarril.CurrentCell = dgvCarril.Rows(index).Cells("CCarril")
                         carril = dgvCarril.CurrentCell.Value
                         dgvCarril.CurrentCell = dgvCarril.Rows(index).Cells("CUsuario")
-                        Dim UN As String = dgvCarril.CurrentCell.Value
-                        usuarioID = UN.Substring(0, UN.IndexOf("-"))
+                        Dim usuarioTurno As String = dgvCarril.CurrentCell.Value
+                        usuarioID = usuarioTurno.Substring(0, usuarioTurno.IndexOf("-"))
 
                         _consulta = "SELECT Importe from Operacion where CasetaID=" & lblPlazaID.Text & " And carrilId = " & CStr(carril) & " And cuerpo ='" & cuerpo & "' And FechaOperacion='" & _fechaInicio.ToString("yyyy-MM-dd") & "' And HoraInicio='" & _horaInicio & "' And TipoOperacion ='FONDO';"
                         _ex = _transacciones.Suma(_consulta, _importeFondo)
@@ -231,7 +231,7 @@ Partial Public Class frmRemoto
 
                         'usuarioID CR
                         dgvTurno.CurrentCell = dgvTurno.Rows(index).Cells("Usuario")
-                        Dim Auxiliar As String = dgvTurno.CurrentCell.Value
+                        Dim usuarioTurnoActual As String = dgvTurno.CurrentCell.Value
 
                         'FechaReloj
                         dgvTurno.CurrentCell = dgvTurno.Rows(index).Cells("FechaInicio")
@@ -318,7 +318,7 @@ Partial Public Class frmRemoto
                         End If
 
                         '7JUL2019
-                        Dim usuarioTurnoActualID As Integer = CInt(Auxiliar.Substring(0, Auxiliar.IndexOf("-")))
+                        Dim usuarioTurnoActualID As Integer = CInt(usuarioTurnoActual.Substring(0, usuarioTurnoActual.IndexOf("-")))
                         Dim usuariosCR As String = "Select UsuarioID,CONCAT(UsuarioID, '-',ApellidoPaterno,' ',ApellidoMaterno, ' ',Nombre) as Usuario 
                                                  from Usuario where Activo='Activo' 
                                                  And CasetaID=" & lblPlazaID.Text & " 
