@@ -180,7 +180,7 @@ Public Class frmLogin
 
 
         Qry = "Insert Into sc_log(UserName,description,Inserted_date) Values ('" & txtUsr.Text & "','acceso a monitor','" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "')"
-        Dim exRES As Exception = _transacciones.Actualizar(Qry)
+        _transacciones.Actualizar(Qry)
 
         Dim frmDetalle As New frmRemoto(datosRetorno, _fila, _sCadenaConexion)
 

@@ -69,7 +69,7 @@ Partial Public Class frmRemoto
 
     Private Sub ObtenerFilaGridCarril(ByVal proceso As String)
         Try
-            Dim index As Integer = CInt(dgvCarril.CurrentCell.RowIndex)
+            Dim index As Integer = dgvCarril.CurrentCell.RowIndex
             Dim carril As Integer = 0
             Dim cuerpo As String = ""
             Dim usuarioID As Integer = CInt(lblUsuario.Text)
@@ -195,7 +195,7 @@ Partial Public Class frmRemoto
 
     Private Sub ObtenerFilaGrid(ByVal proceso As String)
         Try
-            Dim index As Integer = CInt(dgvTurno.CurrentCell.RowIndex)
+            Dim index As Integer = dgvTurno.CurrentCell.RowIndex
             Dim carril As Integer = 0
             Dim cuerpo As String = ""
             Dim usuarioID As Integer = CInt(lblUsuario.Text)

@@ -495,7 +495,7 @@ Partial Public Class frmRemoto
 
         If Me.dgvRetiros.RowCount <= 0 Then Return
         If e.ColumnIndex < 2 Then Return
-        Dim name = CType(Me.dgvRetiros.Columns(e.ColumnIndex), System.Windows.Forms.DataGridViewColumn).Name
+        Dim name = Me.dgvRetiros.Columns(e.ColumnIndex).Name
         ObtenerFilaGridRetiros(name)
 
     End Sub
@@ -509,7 +509,7 @@ Partial Public Class frmRemoto
             ActivarSincronizacion()
             System.Threading.Thread.Sleep(500)
         End If
-        Dim name = CType(Me.dgvCarril.Columns(e.ColumnIndex), System.Windows.Forms.DataGridViewColumn).Name
+        Dim name = Me.dgvCarril.Columns(e.ColumnIndex).Name
         ObtenerFilaGridCarril(name)
     End Sub
 
@@ -597,7 +597,7 @@ Partial Public Class frmRemoto
             ActivarSincronizacion()
             System.Threading.Thread.Sleep(500)
         End If
-        Dim name = CType(Me.dgvTurno.Columns(e.ColumnIndex), DataGridViewColumn).Name
+        Dim name = Me.dgvTurno.Columns(e.ColumnIndex).Name
         ObtenerFilaGrid(name)
     End Sub
 
@@ -611,7 +611,7 @@ Partial Public Class frmRemoto
         If (Me.dgvEstatusDispositivos Is Nothing) Then Return
         If Me.dgvEstatusDispositivos.RowCount <= 0 Then Return
         If e.ColumnIndex < 0 Then Return
-        Dim name = CType(Me.dgvEstatusDispositivos.Columns(e.ColumnIndex), System.Windows.Forms.DataGridViewColumn).Name
+        Dim name = Me.dgvEstatusDispositivos.Columns(e.ColumnIndex).Name
         ObtenerFilaGridDispositivos(name)
     End Sub
 
@@ -627,9 +627,7 @@ Partial Public Class frmRemoto
                 Dim segundos As Integer = DateDiff(DateInterval.Second, ds.Tables(0).Rows(0)("Fecha"), Now)
                 If segundos > _tiempoDesconectado Then
                     Dim up As String = "Update estadodispositivos Set Estatus = 'NOTOK', AlarmaID=60 where ID=15;"
-                    Dim ex As Exception = _transacciones.Actualizar(up)
-                    If ex Is Nothing Then
-                    End If
+                    _transacciones.Actualizar(up)
                 End If
             End If
             _conteoServidor += 1
